@@ -231,7 +231,8 @@ Module GlobalVars
     Public Marks As String = "ÁÉÍÓÚÑÜ"
     ''' <summary>
     ''' The sets differ only at the end: AlphaChars adds a space, AlphaCharsX has none, AlphaCharsXP
-    ''' adds an asterisk, and AlphaCharsPH adds both.
+    ''' adds an asterisk and leaves out the hyphen, which GetWords drops as a word break, and
+    ''' AlphaCharsPH adds both.
     ''' </summary>
     Public AlphaChars As String = "ÁÉÍÓÚÑÜABCDEFGHIJKLMNOPQRSTUVWXYZ-\/ "
     Public AlphaCharsX As String = "ÁÉÍÓÚÑÜABCDEFGHIJKLMNOPQRSTUVWXYZ-\/"
@@ -239,7 +240,7 @@ Module GlobalVars
     ''' Only unaccented A to Z, 26 letters.
     ''' </summary>
     Public AlphaCh As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZ"
-    Public AlphaCharsXP As String = "ÁÉÍÓÚÑÜABCDEFGHIJKLMNOPQRSTUVWXYZ*-\/"
+    Public AlphaCharsXP As String = "ÁÉÍÓÚÑÜABCDEFGHIJKLMNOPQRSTUVWXYZ*\/"
     Public AlphaCharsPH As String = "ÁÉÍÓÚÑÜABCDEFGHIJKLMNOPQRSTUVWXYZ*-\/ "
 
     Public BDRecord As SpaceRecord

@@ -233,12 +233,12 @@ Partial Public Class Main1
                 Exit Sub
             End If
 
-            ' The chosen file name is treated as a folder path, and its last segment becomes the
-            ' puzzle name. For example, D:\Puz\Cats gives the folder D:\Puz\Cats and the file
-            ' D:\Puz\Cats\Cats CW.bin.
+            ' The chosen file name is treated as a folder path, and its last segment (after "\" or
+            ' "/") becomes the puzzle name. For example, D:\Puz\Cats gives the folder D:\Puz\Cats
+            ' and the file D:\Puz\Cats\Cats CW.bin.
             DirName = SaveFD.FileName
             I = DirName.Length - 1
-            While DirName.Substring(I, 1) <> "\"
+            While DirName.Substring(I, 1) <> "\" And DirName.Substring(I, 1) <> "/"
                 I = I - 1
             End While
             PuzzleName = DirName.Substring(I + 1)
@@ -288,9 +288,9 @@ Partial Public Class Main1
         '*****************************************************************
         String1 = DirName
         I = String1.Length - 1
-        ' The scan stops at index 1 so it cannot go past the start of the string. If no backslash
+        ' The scan stops at index 1 so it cannot go past the start of the string. If no "\" or "/"
         ' is found after index 1, the whole path is kept.
-        While Not String1.Substring(I, 1) = "\" And Not I = 1
+        While Not String1.Substring(I, 1) = "\" And Not String1.Substring(I, 1) = "/" And Not I = 1
             I = I - 1
         End While
         If I > 1 Then

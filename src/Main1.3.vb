@@ -154,9 +154,19 @@ lab56:
         Loop While I2 <= NMatches
         StreamW.Close()
         FS1.Close()
+        ' The same matches go beside it as "<puzzle> CW Quiz.bin", in the layout LoadQuizzes reads.
+        FS1 = New System.IO.FileStream(FileName.Replace(" QuizPaper.txt", " Quiz.bin"), System.IO.FileMode.Create, System.IO.FileAccess.Write)
+        Dim BinW As New System.IO.BinaryWriter(FS1)
+        BinW.Write(NMatches) : BinW.Write(GroupN)
+        For N1 = 1 To NMatches
+            BinW.Write(Match(N1).Clue) : BinW.Write(Match(N1).Word)
+            BinW.Write(Match(N1).Num) : BinW.Write(Match(N1).NumW) : BinW.Write(Match(N1).NumC)
+        Next N1
+        BinW.Close()
+        FS1.Close()
     End Sub
 
-    Private Sub toolEditClues_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub toolEditClues_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolEditClues.Click
         ReadCWFile()
         ' 2 is DialogResult.Cancel. Nothing is read and this form stays shown.
         If MyResult = 2 Then Return
@@ -174,12 +184,13 @@ lab56:
         If MyResult = 2 Then Return
         FileName = FileD1.FileName
         DataName = FileName
-        ' Walk back to the last backslash. Dir keeps that backslash at its end.
+        ' Walk back to the last "\" or "/". Dir keeps that separator at its end, and holds only the
+        ' system's own separator, so that Image.Save finds the folder too.
         I = FileName.Length - 1
-        Do While FileName.Substring(I, 1) <> "\"
+        Do While FileName.Substring(I, 1) <> "\" And FileName.Substring(I, 1) <> "/"
             I = I - 1
         Loop
-        Dir = FileName.Substring(0, I + 1)
+        Dir = FileName.Substring(0, I + 1).Replace("\", System.IO.Path.DirectorySeparatorChar)
         Dim FS2 As New System.IO.FileStream(FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
         Dim BinR As New System.IO.BinaryReader(FS2)
         ' The read order must match the file exactly: width, then height, then ten fields per

@@ -219,12 +219,12 @@ Partial Public Class Main1
             PuzzleSolved = False
             FileName = openFile.FileName
 
-            ' Scans back from the end for the last "\" to split the folder from the file name. For
-            ' "C:\P\xCW.bin" J2 stops at 4, giving file "xCW.bin" and folder "C:\P\". With no "\"
-            ' J2 reaches 0, and nothing is split or stored.
+            ' Scans back from the end for the last "\" or "/" to split the folder from the file name.
+            ' For "C:\P\xCW.bin" J2 stops at 4, giving file "xCW.bin" and folder "C:\P\". With no
+            ' separator J2 reaches 0, and nothing is split or stored.
             J2 = FileName.Length - 1
             String1 = FileName.Substring(J2, 1)
-            Do While String1 <> "\" And J2 <> 0
+            Do While String1 <> "\" And String1 <> "/" And J2 <> 0
                 J2 = J2 - 1
                 String1 = FileName.Substring(J2, 1)
             Loop
@@ -335,7 +335,7 @@ Partial Public Class Main1
 
             J2 = FileName.Length - 1
             String1 = FileName.Substring(J2, 1)
-            Do While String1 <> "\" And J2 <> 0
+            Do While String1 <> "\" And String1 <> "/" And J2 <> 0
                 J2 = J2 - 1
                 String1 = FileName.Substring(J2, 1)
             Loop
@@ -480,7 +480,7 @@ Partial Public Class Main1
             FileName = FileName2
             J2 = FileName.Length - 1
             String1 = FileName.Substring(J2, 1)
-            Do While String1 <> "\" And J2 <> 0
+            Do While String1 <> "\" And String1 <> "/" And J2 <> 0
                 J2 = J2 - 1
                 String1 = FileName.Substring(J2, 1)
             Loop
@@ -590,7 +590,7 @@ Partial Public Class Main1
 
     End Sub
 
-    Private Sub WorkQuizToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub WorkQuizToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WorkQuizToolStripMenuItem.Click
         LoadQuizzes()
     End Sub
 #End Region

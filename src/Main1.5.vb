@@ -18,7 +18,7 @@ Partial Public Class Main1
     End Sub
 
 
-    Private Sub toolMake13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub toolMake13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolMake13.Click
         Create13Puzzle()
 
 

@@ -96,7 +96,7 @@ Partial Public Class Main1
         Dim I1 As Integer
         I1 = String1.Length - 1
 
-        Do Until I1 = 0 Or String1.Chars(I1) = "\"
+        Do Until I1 = 0 Or String1.Chars(I1) = "\" Or String1.Chars(I1) = "/"
             I1 = I1 - 1
         Loop
 
@@ -123,7 +123,7 @@ Partial Public Class Main1
         Dim I1 As Integer
         I1 = String1.Length - 1
 
-        Do Until I1 = 0 Or String1.Chars(I1) = "\"
+        Do Until I1 = 0 Or String1.Chars(I1) = "\" Or String1.Chars(I1) = "/"
             I1 = I1 - 1
         Loop
 
@@ -149,7 +149,7 @@ Partial Public Class Main1
         Dim I1 As Integer
         I1 = String1.Length - 1
 
-        Do Until I1 = 0 Or String1.Chars(I1) = "\"
+        Do Until I1 = 0 Or String1.Chars(I1) = "\" Or String1.Chars(I1) = "/"
             I1 = I1 - 1
         Loop
 
@@ -175,20 +175,20 @@ Partial Public Class Main1
         Dim I1 As Integer
         I1 = String1.Length - 1
 
-        Do Until I1 = 0 Or String1.Chars(I1) = "\"
+        Do Until I1 = 0 Or String1.Chars(I1) = "\" Or String1.Chars(I1) = "/"
             I1 = I1 - 1
         Loop
 
         Dim i As Integer = String1.Length - 1
         String2 = String1.ToUpper
         ' The last dot is searched for on an upper-cased copy. The name kept is the text between
-        ' the last backslash and that dot. For C:\W\Food.txt, I1 = 4 and i = 9, giving Food and
+        ' the last "\" or "/" and that dot. For C:\W\Food.txt, I1 = 4 and i = 9, giving Food and
         ' the file name Dir & "Food Sol.bmp".
         Do Until i = 0 Or String2.Chars(i) = "."
             i = i - 1
         Loop
 
-        ' With no backslash, no dot, or a dot right after the backslash, the base name is empty
+        ' With no separator, no dot, or a dot right after the backslash, the base name is empty
         ' and only " Sol.bmp" is appended to Dir.
         If i = 0 Or I1 = 0 Or I1 + 1 = i Then
             String1 = ""
@@ -205,7 +205,7 @@ Partial Public Class Main1
         Dim I1 As Integer
         I1 = String1.Length - 1
 
-        Do Until I1 = 0 Or String1.Chars(I1) = "\"
+        Do Until I1 = 0 Or String1.Chars(I1) = "\" Or String1.Chars(I1) = "/"
             I1 = I1 - 1
         Loop
 
@@ -230,7 +230,7 @@ Partial Public Class Main1
         Dim I1 As Integer
         I1 = String1.Length - 1
 
-        Do Until I1 = 0 Or String1.Chars(I1) = "\"
+        Do Until I1 = 0 Or String1.Chars(I1) = "\" Or String1.Chars(I1) = "/"
             I1 = I1 - 1
         Loop
 
@@ -471,8 +471,8 @@ Partial Public Class Main1
             FileName = "Missed Words (Format 1 2 3).txt"
         End If
 
-        ' ReviewMissed_Click opens files from this same Words folder with a *missed*.txt filter,
-        ' which matches this name.
+        ' ReviewMissed_Click opens files from this same Words folder with a *missed*.txt and
+        ' *Missed*.txt filter, which matches this name where filters are case-sensitive too.
         FileName = Application.StartupPath & "\Words\" & FileName
 
         StreamOut = New FileStream(FileName, FileMode.Create, FileAccess.Write)
@@ -537,7 +537,7 @@ Partial Public Class Main1
         Dim FD As New OpenFileDialog
         Dim w1 As IO.StreamReader
 
-        FD.Filter = "(*missed*.txt)|*missed*.txt"
+        FD.Filter = "(*missed*.txt)|*missed*.txt;*Missed*.txt"
 
         DirName = Application.StartupPath & "\Words\"
         FD.InitialDirectory = DirName

@@ -84,5 +84,8 @@ Partial Class Main1
     Friend WithEvents Item34 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Item23 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TimerMC As System.Windows.Forms.Timer
+    Friend WithEvents toolEditClues As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolMake13 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WorkQuizToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
 End Class

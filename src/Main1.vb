@@ -29,8 +29,10 @@ Partial Public Class Main1
         Me.MenuCreate = New System.Windows.Forms.ToolStripMenuItem
         Me.toolLoadText = New System.Windows.Forms.ToolStripMenuItem
         Me.toolSaveCreation = New System.Windows.Forms.ToolStripMenuItem
+        Me.toolEditClues = New System.Windows.Forms.ToolStripMenuItem
         Me.toolPaper = New System.Windows.Forms.ToolStripMenuItem
         Me.ToolPaperQuiz = New System.Windows.Forms.ToolStripMenuItem
+        Me.toolMake13 = New System.Windows.Forms.ToolStripMenuItem
         Me.toolExit = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuWork = New System.Windows.Forms.ToolStripMenuItem
         Me.toolLoadPuzzle = New System.Windows.Forms.ToolStripMenuItem
@@ -50,6 +52,7 @@ Partial Public Class Main1
         Me.toolClose = New System.Windows.Forms.ToolStripMenuItem
         Me.SaveMissed = New System.Windows.Forms.ToolStripMenuItem
         Me.ReviewMissed = New System.Windows.Forms.ToolStripMenuItem
+        Me.WorkQuizToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.menuHelp = New System.Windows.Forms.ToolStripMenuItem
         Me.lblTotal = New System.Windows.Forms.Label
         Me.Label3 = New System.Windows.Forms.Label
@@ -288,7 +291,7 @@ Partial Public Class Main1
         '
         'MenuCreate
         '
-        Me.MenuCreate.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolLoadText, Me.toolSaveCreation, Me.toolPaper, Me.ToolPaperQuiz, Me.toolExit})
+        Me.MenuCreate.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolLoadText, Me.toolSaveCreation, Me.toolEditClues, Me.toolPaper, Me.ToolPaperQuiz, Me.toolMake13, Me.toolExit})
         Me.MenuCreate.Name = "MenuCreate"
         Me.MenuCreate.Size = New System.Drawing.Size(89, 20)
         Me.MenuCreate.Text = "Create Puzzle"
@@ -310,6 +313,13 @@ Partial Public Class Main1
         Me.toolSaveCreation.Text = "Save Crossword"
         Me.toolSaveCreation.ToolTipText = "Archivar Crucigrama"
         '
+        'toolEditClues
+        '
+        Me.toolEditClues.Name = "toolEditClues"
+        Me.toolEditClues.Size = New System.Drawing.Size(163, 22)
+        Me.toolEditClues.Text = "Edit Clues"
+        Me.toolEditClues.ToolTipText = "Escribir Indicaciones"
+        '
         'toolPaper
         '
         Me.toolPaper.Name = "toolPaper"
@@ -324,6 +334,13 @@ Partial Public Class Main1
         Me.ToolPaperQuiz.Text = "Paper Quizzes"
         Me.ToolPaperQuiz.ToolTipText = "Pruebas de Papel"
         '
+        'toolMake13
+        '
+        Me.toolMake13.Name = "toolMake13"
+        Me.toolMake13.Size = New System.Drawing.Size(163, 22)
+        Me.toolMake13.Text = "8 x 8 Layout"
+        Me.toolMake13.ToolTipText = "Tablero de 8 x 8"
+        '
         'toolExit
         '
         Me.toolExit.Name = "toolExit"
@@ -333,7 +350,7 @@ Partial Public Class Main1
         '
         'MenuWork
         '
-        Me.MenuWork.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolLoadPuzzle, Me.toolSavePuzzle, Me.toolReset, Me.toolErrors, Me.toolClose, Me.SaveMissed, Me.ReviewMissed})
+        Me.MenuWork.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.toolLoadPuzzle, Me.toolSavePuzzle, Me.toolReset, Me.toolErrors, Me.toolClose, Me.SaveMissed, Me.ReviewMissed, Me.WorkQuizToolStripMenuItem})
         Me.MenuWork.Name = "MenuWork"
         Me.MenuWork.Size = New System.Drawing.Size(83, 20)
         Me.MenuWork.Text = "Work Puzzle"
@@ -465,6 +482,13 @@ Partial Public Class Main1
         Me.ReviewMissed.Size = New System.Drawing.Size(188, 22)
         Me.ReviewMissed.Text = "Review Missed Words"
         Me.ReviewMissed.ToolTipText = "Revisar de Palabras Incorrectas"
+        '
+        'WorkQuizToolStripMenuItem
+        '
+        Me.WorkQuizToolStripMenuItem.Name = "WorkQuizToolStripMenuItem"
+        Me.WorkQuizToolStripMenuItem.Size = New System.Drawing.Size(188, 22)
+        Me.WorkQuizToolStripMenuItem.Text = "Work Quiz"
+        Me.WorkQuizToolStripMenuItem.ToolTipText = "Hacer Prueba"
         '
         'menuHelp
         '

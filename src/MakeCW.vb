@@ -97,8 +97,8 @@ Module MakeCW
                         For I As Integer = 0 To String1.Length - 1
                             ' Characters in AlphaCharsXP are kept, uppercased. A space or hyphen
                             ' is dropped and counts a word break, and any other character is
-                            ' dropped silently. If its characters pass both sets, "ice-cream cone"
-                            ' gives Word "ICECREAMCONE" and NWords " (3 words)".
+                            ' dropped silently. If its characters pass AlphaCharsPH, "ice-cream
+                            ' cone" gives Word "ICECREAMCONE" and NWords " (3 words)".
                             If AlphaCharsXP.Contains(String1.Substring(I, 1).ToUpper) Then String1ToWord = String1ToWord & String1.Substring(I, 1).ToUpper Else If String1.Substring(I, 1) = " " Or String1.Substring(I, 1) = "-" Then Cnt2 = Cnt2 + 1
                         Next
                         If Cnt2 > 1 Then
@@ -512,11 +512,12 @@ A28:
         If MyResult <> DialogResult.Cancel Then
             Dim S As String
             S = FileDialog1.FileName
-            ' Walks back to the last "\" so that only the file name is shown: "...\Words\list.txt"
-            ' shows "list.txt". If no "\" is found before index 0, the full path is shown.
+            ' Walks back to the last "\" or "/" so that only the file name is shown:
+            ' "...\Words\list.txt" shows "list.txt". If none is found before index 0, the full path
+            ' is shown.
             J2 = S.Length - 1
             String1 = S.Substring(J2, 1)
-            Do Until String1 = "\" Or J2 = 0
+            Do Until String1 = "\" Or String1 = "/" Or J2 = 0
                 J2 = J2 - 1
                 String1 = S.Substring(J2, 1)
             Loop
@@ -1484,10 +1485,10 @@ A10:
     Public Sub Drawboard(ByVal Numbers As Boolean, ByVal Letters As Boolean)
         ' Drawing through CreateGraphics is not kept when picGrid repaints.
         GraphOb1 = Main1.picGrid.CreateGraphics
-        ' Cells are square, and the smaller of the two fits wins, with 4 pixels of margin. A
-        ' 454-pixel box with 15 columns gives Int(450 / 15) = 30.
-        XScale = Int((Main1.picGrid.Width - 4) / XWordSizeHor)
-        YScale = Int((Main1.picGrid.Height - 4) / XWordSizeVer)
+        ' Cells are square, and the smaller of the two fits wins, with 5 pixels of margin as in
+        ' ClearGrid. A 455-pixel box with 15 columns gives Int(450 / 15) = 30.
+        XScale = Int((Main1.picGrid.Width - 5) / XWordSizeHor)
+        YScale = Int((Main1.picGrid.Height - 5) / XWordSizeVer)
         If XScale > YScale Then XScale = YScale
         If YScale > XScale Then YScale = XScale
         ' Trans scales Font10 to the cell size. Positions are divided by Trans because

@@ -389,7 +389,8 @@ Public Class WriteClues
             DefsName = "c:\CWFiles\DefList\PreviousDefs.bin"
 
             ' Written in the layout OpenClueFile reads. FileMode.Create makes the file but not its
-            ' folder.
+            ' folder, so the folder is made first.
+            My.Computer.FileSystem.CreateDirectory("c:\CWFiles\DefList")
             IFile = New FileStream(DefsName, FileMode.Create, FileAccess.Write)
             BinOut = New BinaryWriter(IFile)
 
