@@ -188,7 +188,7 @@ Partial Public Class Main1
             i = i - 1
         Loop
 
-        ' With no separator, no dot, or a dot right after the backslash, the base name is empty
+        ' With no separator, no dot, or a dot right after the separator, the base name is empty
         ' and only " Sol.bmp" is appended to Dir.
         If i = 0 Or I1 = 0 Or I1 + 1 = i Then
             String1 = ""

@@ -21,10 +21,11 @@ Public Class CreatePuzzleTests
     End Sub
 
     <Fact>
-    Public Sub LoadTextFile_SeparatorAndTwoWayLayouts()
+    Public Sub LoadTextFile_ClueFirstSeparatorAndTwoWayLayouts()
         Run(Sub()
                 Dim folder = Scratch()
                 Dim cases = {
+                    Tuple.Create(2, {"sun", "sol"}, {"SOL", "Sun"}),
                     Tuple.Create(4, {"sol = sun", "no separator here", "luna = moon"}, {"SOL", "Sun", "LUNA", "Moon"}),
                     Tuple.Create(5, {"sun = sol"}, {"SOL", "Sun"}),
                     Tuple.Create(6, {"sol = sun"}, {"SOL", "Sun", "SUN", "Sol"}),
@@ -41,13 +42,17 @@ Public Class CreatePuzzleTests
     End Sub
 
     <Fact>
-    Public Sub LoadTextFile_OddLineCountIsRefused()
+    Public Sub LoadTextFile_RefusesAnOddLineCountAndAListWithoutUsableWords()
         Run(Sub()
-                Dim list = Path.Combine(Scratch(), "odd.txt")
-                File.WriteAllLines(list, {"gato", "cat", "perro"})
-                LoadWords(list, 1, ";", "OK")
+                Dim folder = Scratch()
+                File.WriteAllLines(folder & "/odd.txt", {"gato", "cat", "perro"})
+                LoadWords(folder & "/odd.txt", 1, ";", "OK")
                 Assert.StartsWith("There is an odd number of lines in your file.", Boxes.Messages.Single())
                 Assert.Equal(0, TotNumWords)
+                Assert.False(WordsLoaded Or Main1.butPlaceWords.Enabled)
+                File.WriteAllLines(folder & "/none.txt", {"r2d2", "robot", "c3po", "robot"})
+                LoadWords(folder & "/none.txt", 1, ";", "OK")
+                Assert.StartsWith("There are no words to work with.", Boxes.Messages.Single())
                 Assert.False(WordsLoaded Or Main1.butPlaceWords.Enabled)
             End Sub)
     End Sub

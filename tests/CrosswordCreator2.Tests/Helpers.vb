@@ -8,21 +8,18 @@ Imports System.Threading
 ''' </summary>
 Public Class ProgramFiles
     Implements IDisposable
-    Private ReadOnly Made As New List(Of String)
+    Private ReadOnly Shipped As String() = {"Folders", "Words", "HelpFile.txt"}
 
     Public Sub New()
-        For Each name In {"Folders", "Words", "HelpFile.txt"}
-            Dim target = Path.Combine(Application.StartupPath, name)
+        For Each name In Shipped
             Dim source = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name)
-            If File.Exists(target) OrElse Directory.Exists(target) Then Continue For
-            Made.Add(target)
-            If Directory.Exists(source) Then My.Computer.FileSystem.CopyDirectory(source, target) Else File.Copy(source, target)
+            Dim target = Path.Combine(Application.StartupPath, name)
+            If Directory.Exists(source) Then My.Computer.FileSystem.CopyDirectory(source, target, True) Else File.Copy(source, target, True)
         Next
-        Made.Add(ScratchRoot)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each target In Made
+        For Each target In Shipped.Select(Function(name) Path.Combine(Application.StartupPath, name)).Concat({ScratchRoot})
             If Directory.Exists(target) Then Directory.Delete(target, True) Else File.Delete(target)
         Next
     End Sub
@@ -208,7 +205,7 @@ End Module
 ''' a test: a file dialog gets the reply typed as its file name ("" cancels it), an input box gets the
 ''' reply as its text, a message box gets "Yes", "No" or else OK. It keeps each message's text and
 ''' the names each file dialog listed; a box that comes with no reply left is cancelled or given OK,
-''' and noted as unexpected.
+''' and one still open after five seconds is cancelled, both noted as unexpected.
 ''' </summary>
 Public Class Answers
     Implements IDisposable
@@ -228,6 +225,10 @@ Public Class Answers
         For Each box In shown
             Dim views = box.Controls.OfType(Of ListView)().ToArray()
             Ticks(box) = If(Ticks.ContainsKey(box), Ticks(box), 0) + 1
+            If Ticks(box) = 50 Then
+                Unexpected.Add("Left open: " & box.Text)
+                box.DialogResult = DialogResult.Cancel
+            End If
             ' A file dialog is answered once its listing has settled: closing it sooner can deadlock
             ' Mono's file view, which makes thumbnails on a thread of its own.
             If Ticks(box) <> If(views.Length > 0, 5, 1) Then Continue For
@@ -248,7 +249,8 @@ Public Class Answers
                 box.DialogResult = DialogResult.Cancel
             Else
                 entry.Text = reply
-                box.AcceptButton.PerformClick()
+                ' Clicked after this tick, so that a box the click opens is answered too.
+                box.BeginInvoke(New Action(AddressOf box.AcceptButton.PerformClick))
             End If
         Next
     End Sub
