@@ -132,15 +132,17 @@ Public Class PaperAndQuizTests
                     answers.Add(numbered(Entries().First(Function(e) e.Item5 = clue).Item4))
                     QuizForm.butNextClue.PerformClick()
                 Next
-                For Each number In answers.Concat({answers(1), answers(0)})
-                    If QuizForm.butAnswers.Enabled And answers.Count = 4 Then
-                        QuizForm.butAnswers.PerformClick()
-                        Assert.StartsWith("100% Correct", QuizForm.txtWords.Text)
-                        answers.Clear()
-                    End If
-                    QuizForm.txtNum.Text = number
-                    Press(QuizForm.txtNum, Keys.Enter)
-                Next
+                Dim enter = Sub(numbers As IEnumerable(Of String))
+                                For Each number In numbers
+                                    QuizForm.txtNum.Text = number
+                                    Press(QuizForm.txtNum, Keys.Enter)
+                                Next
+                            End Sub
+                enter(answers)
+                Assert.True(QuizForm.butAnswers.Enabled)
+                QuizForm.butAnswers.PerformClick()
+                Assert.StartsWith("100% Correct", QuizForm.txtWords.Text)
+                enter({answers(1), answers(0)})
                 QuizForm.butAnswers.PerformClick()
                 Assert.StartsWith("50% Correct", QuizForm.txtWords.Text)
                 QuizForm.butNext.PerformClick()
