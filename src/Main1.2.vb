@@ -60,12 +60,14 @@ Partial Public Class Main1
     End Sub
 
     ''' <summary>
-    ''' Selects a size mode from TotNumWords, then enables the controls for that mode. Redraw and
-    ''' reset are only enabled once a puzzle exists. The word and clue boxes stay off here;
-    ''' EnableWorkPuzzle turns them on.
+    ''' Selects a size mode from TotNumWords, then enables the controls for that mode: before a
+    ''' puzzle is made, lists of up to 60 words get minimum size. Once one is made, custom size
+    ''' stays selected, which the closing lines of MakeXWord read. Redraw and reset are only
+    ''' enabled once a puzzle exists. The word and clue boxes stay off here; EnableWorkPuzzle turns
+    ''' them on.
     ''' </summary>
     Sub EnableCreatePuzzle()
-        If TotNumWords <= -60 Then
+        If TotNumWords <= 60 And Not CWMade Then
             RadMinimum.Checked = True : LblCols.Enabled = False : LblRows.Enabled = False : txtCols.Enabled = False
             txtRows.Enabled = False : Label1.Enabled = True : txtIter.Enabled = True : Label4.Enabled = False
             txtMaxTime.Enabled = False : Label5.Enabled = False : txtMinWord.Enabled = False

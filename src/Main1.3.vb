@@ -40,6 +40,9 @@ Partial Public Class Main1
                 End If
             Next C
         Next R
+        ' A group holds 2 words at least, so with fewer no size can be given: nothing is written
+        ' and LetIn tells ToolPaperQuiz_Click so.
+        If NMatches < 2 Then LetIn = False : Return
 lab13:
         ' The suggested group size is 20, or all the words when there are fewer.
         I = 20

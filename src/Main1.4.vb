@@ -536,6 +536,7 @@ Partial Public Class Main1
             Next
             writer.Close()
             output.Close()
+            Saved = True
         End If
         ' This runs whether or not the dialog was cancelled, so solving resumes either way.
         TimerSolve.Enabled = True

@@ -224,6 +224,7 @@ Partial Public Class Main1
                 End If
             Next
         Next
+        GridGraphics.Dispose()
 
 
         GetGridFileName()
@@ -310,6 +311,7 @@ Partial Public Class Main1
                 End If
             Next
         Next
+        GridGraphics.Dispose()
 
 
         GetGridFileName()
@@ -539,6 +541,7 @@ Partial Public Class Main1
                 End If
             Next
         Next
+        GridGraphics.Dispose()
 
 
         GetGrid12FileName()

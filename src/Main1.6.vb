@@ -77,6 +77,7 @@ Partial Public Class Main1
                 End If
             Next
         Next
+        G3.Dispose()
 
         ' FileName is a shared field that every Get...FileName routine overwrites, so it is set
         ' right before the save that uses it.
@@ -453,7 +454,8 @@ Partial Public Class Main1
 
         MakePaperQuizzes()
 
-        MsgBox("Files have been created for Paper Quizzes." & vbCrLf & vbCrLf & "Ficheros han sido creado para Examenes de Papel.")
+        ' LetIn is False when MakePaperQuizzes wrote nothing.
+        If LetIn Then MsgBox("Files have been created for Paper Quizzes." & vbCrLf & vbCrLf & "Ficheros han sido creado para Examenes de Papel.")
     End Sub
 
     Private Sub SaveMissed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveMissed.Click

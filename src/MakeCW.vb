@@ -5,8 +5,8 @@ Imports Crossword_Creator_2.GlobalVars
 Module MakeCW
 
     Public Sub GetWords()
-        ' Each block below reopens DataFileName and reads it from the start. The counting passes
-        ' only enforce limits and keep none of the content.
+        ' Each block below closes DataFileName and reopens it to read from the start. The counting
+        ' passes only enforce limits and keep none of the content.
         Dim MyStream As StreamReader = New StreamReader(DataFileName)
         If Not Cancel Then
             ' Layouts 1 to 3 keep words and clues on alternate lines, so an odd line count is
@@ -20,12 +20,13 @@ Module MakeCW
                 If (Cnt Mod 2) = 1 Then
                     MsgBox("There is an odd number of lines in your file. The puzzle will not be created." & vbCrLf & vbCrLf & "Hay un numero impar de lineas en su fichero. El crucigrama no estara creado.")
                     TotNumWords = 0
+                    MyStream.Close()
                     Exit Sub
                 End If
             End If
 
             If FileFormat = 1 Or FileFormat = 2 Then
-                MyStream = New StreamReader(DataFileName)
+                MyStream.Close() : MyStream = New StreamReader(DataFileName)
                 Cnt = 0
                 Do While Not MyStream.EndOfStream
                     String1 = MyStream.ReadLine()
@@ -36,12 +37,13 @@ Module MakeCW
                 If Cnt > 1000000 Then
                     MsgBox("Number of words must be limited to 150,000. You have " & (Cnt / 2).ToString("F0") & "." & vbCrLf & vbCrLf & "Numero maxima de palabras: 150,000. Usted tiene " & (Cnt / 2).ToString("F0") & ".")
                     TotNumWords = 0
+                    MyStream.Close()
                     Exit Sub
                 End If
             End If
 
             If FileFormat = 4 Or FileFormat = 5 Or FileFormat = 7 Then
-                MyStream = New StreamReader(DataFileName)
+                MyStream.Close() : MyStream = New StreamReader(DataFileName)
                 Cnt = 0
                 Do While Not MyStream.EndOfStream
                     String1 = MyStream.ReadLine()
@@ -52,12 +54,13 @@ Module MakeCW
                 If Cnt > 500000 Then
                     MsgBox("Number of words must be limited to 150,000. You have " & (Cnt / 2).ToString("F0") & "." & vbCrLf & vbCrLf & "Numero maxima de palabras: 150,000. Usted tiene " & (Cnt / 2).ToString("F0") & ".")
                     TotNumWords = 0
+                    MyStream.Close()
                     Exit Sub
                 End If
             End If
 
             If FileFormat = 3 Or FileFormat = 6 Then
-                MyStream = New StreamReader(DataFileName)
+                MyStream.Close() : MyStream = New StreamReader(DataFileName)
                 Cnt = 0
                 Do While Not MyStream.EndOfStream
                     String1 = MyStream.ReadLine()
@@ -68,12 +71,13 @@ Module MakeCW
                 If Cnt > 500000 Then
                     MsgBox("Number of words must be limited to 150,000. You have " & (Cnt / 2).ToString("F0") & "." & vbCrLf & vbCrLf & "Numero maxima de palabras: 150,000. Usted tiene " & (Cnt / 2).ToString("F0") & ".")
                     TotNumWords = 0
+                    MyStream.Close()
                     Exit Sub
                 End If
             End If
 
             If FileFormat = 1 Then
-                MyStream = New StreamReader(DataFileName)
+                MyStream.Close() : MyStream = New StreamReader(DataFileName)
                 Cnt = 0
                 Do While Not MyStream.EndOfStream
                     ' Layout 1 has a word line followed by a clue line. The even line count
@@ -124,7 +128,7 @@ A23:
             End If
 
             If FileFormat = 2 Then
-                MyStream = New StreamReader(DataFileName)
+                MyStream.Close() : MyStream = New StreamReader(DataFileName)
                 Cnt = 0
                 Do While Not MyStream.EndOfStream
                     ' Layout 2 has the clue line first, then the word line.
@@ -164,7 +168,7 @@ A24:
             End If
 
             If FileFormat = 3 Then
-                MyStream = New StreamReader(DataFileName)
+                MyStream.Close() : MyStream = New StreamReader(DataFileName)
                 Cnt = 0
                 Do While Not MyStream.EndOfStream
                     String1 = MyStream.ReadLine().TrimEnd.TrimStart
@@ -239,7 +243,7 @@ A24:
             End If
 
             If FileFormat = 4 Then
-                MyStream = New StreamReader(DataFileName)
+                MyStream.Close() : MyStream = New StreamReader(DataFileName)
                 Cnt = 0
                 Do While Not MyStream.EndOfStream
                     String4 = MyStream.ReadLine.TrimEnd.TrimStart
@@ -284,7 +288,7 @@ A27:
             End If
 
             If FileFormat = 5 Then
-                MyStream = New StreamReader(DataFileName)
+                MyStream.Close() : MyStream = New StreamReader(DataFileName)
                 Cnt = 0
                 Do While Not MyStream.EndOfStream
                     String4 = MyStream.ReadLine.TrimEnd.TrimStart
@@ -328,7 +332,7 @@ A26:
             End If
 
             If FileFormat = 6 Then
-                MyStream = New StreamReader(DataFileName)
+                MyStream.Close() : MyStream = New StreamReader(DataFileName)
                 Cnt = 0
                 Do While Not MyStream.EndOfStream
                     String4 = MyStream.ReadLine.TrimEnd.TrimStart
@@ -399,7 +403,7 @@ A25:
             End If
 
             If FileFormat = 7 Then
-                MyStream = New StreamReader(DataFileName)
+                MyStream.Close() : MyStream = New StreamReader(DataFileName)
                 Cnt = 0
                 Do While Not MyStream.EndOfStream
                     String1 = MyStream.ReadLine().TrimEnd.TrimStart
@@ -436,6 +440,7 @@ A28:
             ' previous value.
             TotNumWords = Cnt
         End If
+        MyStream.Close()
 
         If TotNumWords > 0 Then
             MarksIn = False
@@ -751,6 +756,12 @@ A28:
                 If FirstIndex < 1 Then FirstIndex = 1
                 If FirstIndex > TotNumWords Then FirstIndex = TotNumWords
             Loop Until (Wrds(FirstIndex).Word.Length <= MaxWordHor And Wrds(FirstIndex).Word.Length >= MinWordHor) Or Cnt > TotNumWords + 2
+            ' The first word is placed while the middle cell is empty. One longer than the row
+            ' would run off the grid, so then nothing is built.
+            If Wrds(FirstIndex).Word.Length > XWordSizeHor And BD(Int(XWordSizeVer / 2) + 1, Int(XWordSizeHor / 2) + 1).Letter = "" Then
+                MsgBox("No word was found that fits across the grid." & vbCrLf & vbCrLf & "No se encontro ninguna palabra que quepa en el crucigrama.")
+                Exit Sub
+            End If
         End If
 
         Iter = CInt(Val(Main1.txtIter.Text))
@@ -1519,6 +1530,7 @@ A10:
 
             Next
         Next
+        GraphOb1.Dispose()
 
     End Sub
 
@@ -1588,6 +1600,7 @@ A10:
                 GraphOb1.ScaleTransform(1.0 / Trans, 1.0 / Trans)
             Next
         Next
+        GraphOb1.Dispose()
 
     End Sub
 
@@ -1633,6 +1646,7 @@ A10:
                 GraphOb1.ScaleTransform(1.0 / Trans, 1.0 / Trans)
             Next
         Next
+        GraphOb1.Dispose()
 
     End Sub
 
@@ -1660,6 +1674,7 @@ A10:
         Else
             GraphOb1.FillRectangle(Brushes.Black, Rect1)
         End If
+        GraphOb1.Dispose()
     End Sub
 
     Public Sub ClearGridSolve(ByVal Green As Boolean)
@@ -1684,6 +1699,7 @@ A10:
             GraphOb1.FillRectangle(Brushes.Violet, Rect1)
         End If
         GraphOb1.DrawRectangle(Pens.Black, Rect1)
+        GraphOb1.Dispose()
 
     End Sub
 

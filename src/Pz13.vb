@@ -108,5 +108,6 @@ Module Pz13
                 End If
             Next
         Next
+        GraphOb1.Dispose()
     End Sub
 End Module

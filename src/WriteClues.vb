@@ -75,8 +75,6 @@ Public Class WriteClues
         ' Must run before GetPrevDefs so that NWords and WordDef are filled.
         OpenClueFile()
 
-        Saved = True
-
         Cnt = 0
         For I = 1 To XWordSizeVer
             For J = 1 To XWordSizeHor
@@ -90,6 +88,8 @@ Public Class WriteClues
         CurrWord = 1
 
         GetFirstWord()
+        ' Set after GetFirstWord, whose clue shown in txtClue would clear it.
+        Saved = True
 
         GetPrevDefs()
 
@@ -418,8 +418,7 @@ Public Class WriteClues
         ' This also fires when navigation loads a stored clue into the box, so stepping between
         ' words can clear Saved without any typing.
         Saved = False
-        ' An empty box stores nothing, so clearing the text leaves the cell's last non-empty clue
-        ' in place.
+        ' An empty box has no first letter to capitalise, and clearing the text removes the clue.
         If txtClue.Text.Length > 0 Then
 
             ' Only the stored copy gets a capital first letter; the box keeps what was typed, e.g.
@@ -431,6 +430,9 @@ Public Class WriteClues
 
             If WordDir = "A" Then BD(R, C).HorClueS = string1
             If WordDir = "D" Then BD(R, C).VerClueS = string1
+        Else
+            If WordDir = "A" Then BD(R, C).HorClueS = ""
+            If WordDir = "D" Then BD(R, C).VerClueS = ""
         End If
     End Sub
 

@@ -17,6 +17,7 @@ Public Class CreatePuzzleTests
                 Assert.Equal("list.txt", Main1.TxtFile.Text)
                 Assert.Equal("2", Main1.lblTotal.Text)
                 Assert.True(WordsLoaded And Main1.butPlaceWords.Enabled)
+                Assert.True(Main1.RadMinimum.Checked And Main1.txtIter.Enabled)
             End Sub)
     End Sub
 
@@ -30,9 +31,8 @@ Public Class CreatePuzzleTests
                     Tuple.Create(5, {"sun = sol"}, {"SOL", "Sun"}),
                     Tuple.Create(6, {"sol = sun"}, {"SOL", "Sun", "SUN", "Sol"}),
                     Tuple.Create(3, {"sol", "sun"}, {"SOL", "Sun", "SUN", "Sol"})}
+                Dim list = Path.Combine(folder, "list.txt")
                 For Each pairing In cases
-                    ' GetWords leaves its readers open, so each layout gets a file of its own.
-                    Dim list = Path.Combine(folder, "format" & pairing.Item1 & ".txt")
                     File.WriteAllLines(list, pairing.Item2)
                     LoadWords(list, pairing.Item1, "=")
                     Dim loaded = Enumerable.Range(1, TotNumWords).SelectMany(Function(n) {Wrds(n).Word, Wrds(n).Clue})
@@ -84,7 +84,7 @@ Public Class CreatePuzzleTests
     End Sub
 
     <Fact>
-    Public Sub PlaceWords_RowsPast30AreCorrectedAndNothingIsBuilt()
+    Public Sub PlaceWords_RowsPast30OrWordsLongerThanTheRowBuildNothing()
         Run(Sub()
                 LoadWords(Application.StartupPath & "/Words/animals.txt", 1, ";")
                 Main1.RadCustom.Checked = True
@@ -93,6 +93,17 @@ Public Class CreatePuzzleTests
                 Main1.butPlaceWords.PerformClick()
                 Assert.StartsWith("Number of rows must be within 30.", Boxes.Messages.Single())
                 Assert.Equal("30", Main1.txtRows.Text)
+                Assert.False(CWMade Or Main1.toolSaveCreation.Enabled)
+                Assert.Empty(Entries())
+
+                Dim list = Path.Combine(Scratch(), "long.txt")
+                File.WriteAllLines(list, {"elefante", "elephant", "cocodrilo", "crocodile"})
+                LoadWords(list, 1, ";")
+                Main1.RadCustom.Checked = True
+                Main1.txtRows.Text = "10" : Main1.txtCols.Text = "5" : Main1.txtMinWord.Text = "2" : Main1.txtMaxWord.Text = "20"
+                Reply("OK")
+                Main1.butPlaceWords.PerformClick()
+                Assert.StartsWith("No word was found that fits across the grid.", Boxes.Messages.Single())
                 Assert.False(CWMade Or Main1.toolSaveCreation.Enabled)
                 Assert.Empty(Entries())
             End Sub)

@@ -69,12 +69,14 @@ Public Class PaperAndQuizTests
     End Sub
 
     <Fact>
-    Public Sub PaperQuizzes_WritesNothingWhenAClueIsMissing()
+    Public Sub PaperQuizzes_WritesNorClaimsAnythingWhenAClueIsMissingOrThereIsOneWord()
         Run(Sub()
-                Dim saved = MakeCrossword("Bare", 7, "casa", "sala", "mesa", "cama")
-                Reply("OK", saved, "OK")
-                Main1.ToolPaperQuiz.PerformClick()
-                Assert.Empty(Directory.GetFiles(Path.GetDirectoryName(saved), "*Quiz*"))
+                For Each puzzle As String In {MakeCrossword("Bare", 7, "casa", "sala", "mesa", "cama"), MakeCrossword("One", 1, "gato", "cat")}
+                    Reply("OK", puzzle)
+                    Main1.ToolPaperQuiz.PerformClick()
+                    Assert.Empty(Directory.GetFiles(Path.GetDirectoryName(puzzle), "*Quiz*"))
+                    Assert.StartsWith("Open CW File.", Boxes.Messages.Single())
+                Next
             End Sub)
     End Sub
 
