@@ -100,7 +100,7 @@ Public Class CreatePuzzleTests
                 File.WriteAllLines(list, {"elefante", "elephant", "cocodrilo", "crocodile"})
                 LoadWords(list, 1, ";")
                 Main1.RadCustom.Checked = True
-                Main1.txtRows.Text = "10" : Main1.txtCols.Text = "5" : Main1.txtMinWord.Text = "2" : Main1.txtMaxWord.Text = "20"
+                Main1.txtCols.Text = "5"
                 Reply("OK")
                 Main1.butPlaceWords.PerformClick()
                 Assert.StartsWith("No word was found that fits across the grid.", Boxes.Messages.Single())
