@@ -18,7 +18,7 @@ Public Class Format1
         ' ahead of Close.
         GetWords()
     End Sub
-    Private Sub Format1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Format1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' The group lets only one button be checked, so exactly one of these assignments takes
         ' effect.
         If radFormat1.Checked = True Then FileFormat = 1

@@ -139,7 +139,7 @@ Module GlobalVars
 
     Public Structure ClueRec
         Dim Hor As Boolean
-        Dim CLue As String
+        Dim Clue As String
         Dim Row As Integer
         Dim Col As Integer
     End Structure

@@ -1650,7 +1650,7 @@ A10:
 
     End Sub
 
-    Public Sub ClearGrid(ByVal Red As Boolean)
+    Public Sub ClearGrid(ByVal Green As Boolean)
         GraphOb1 = Main1.picGrid.CreateGraphics
         XScale = Int((Main1.picGrid.Width - 5) / XWordSizeHor)
         YScale = Int((Main1.picGrid.Height - 5) / XWordSizeVer)
@@ -1659,7 +1659,7 @@ A10:
         Rect1.Width = Main1.picGrid.Width
         Rect1.Height = Main1.picGrid.Height
         Rect1.X = 0 : Rect1.Y = 0
-        ' Gray fills the whole picture first. The grid area is then painted green when Red is True
+        ' Gray fills the whole picture first. The grid area is then painted green when Green is True
         ' and black otherwise.
         GraphOb1.FillRectangle(Brushes.Gray, Rect1)
 
@@ -1669,7 +1669,7 @@ A10:
         Rect1.Width = XWordSizeHor * XScale + 1
         Rect1.Height = XWordSizeVer * YScale + 1
         Rect1.X = 0 : Rect1.Y = 0
-        If Red Then
+        If Green Then
             GraphOb1.FillRectangle(Brushes.Green, Rect1)
         Else
             GraphOb1.FillRectangle(Brushes.Black, Rect1)

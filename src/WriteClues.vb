@@ -423,13 +423,13 @@ Public Class WriteClues
 
             ' Only the stored copy gets a capital first letter; the box keeps what was typed, e.g.
             ' "big cat" is stored as "Big cat".
-            string1 = txtClue.Text.Substring(0, 1).ToUpper
+            String1 = txtClue.Text.Substring(0, 1).ToUpper
             For I = 1 To txtClue.Text.Length - 1
-                string1 += txtClue.Text.Substring(I, 1)
+                String1 += txtClue.Text.Substring(I, 1)
             Next
 
-            If WordDir = "A" Then BD(R, C).HorClueS = string1
-            If WordDir = "D" Then BD(R, C).VerClueS = string1
+            If WordDir = "A" Then BD(R, C).HorClueS = String1
+            If WordDir = "D" Then BD(R, C).VerClueS = String1
         Else
             If WordDir = "A" Then BD(R, C).HorClueS = ""
             If WordDir = "D" Then BD(R, C).VerClueS = ""
