@@ -205,7 +205,7 @@ Partial Public Class Main1
 
 
                         GridGraphics.DrawString(BD(CC, RR).Num.ToString, NumFont, Brushes.Black,
-                        CSng(Rect1.X + 1), CSng(Rect1.Y + 1))
+                        Rect1.X + 1, Rect1.Y + 1)
 
                         ' Any pixel in the cell that is not one of the three sampled colours, such
                         ' as a smoothed text edge, is forced to pure black. This gives numbers
@@ -524,7 +524,7 @@ Partial Public Class Main1
                     End If
                     If BD(CC, RR).Num <> 0 Then
                         GridGraphics.DrawString(BD(CC, RR).Num.ToString, NumFont, Brushes.Black,
-                            CSng(Rect1.X + 1), CSng(Rect1.Y + 1))
+                            Rect1.X + 1, Rect1.Y + 1)
 
                         ' Only numbered cells are cleaned to black; hint letters keep their font
                         ' smoothing.

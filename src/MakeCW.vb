@@ -764,7 +764,7 @@ A28:
             End If
         End If
 
-        Iter = CInt(Val(Main1.txtIter.Text))
+        Iter = Val(Main1.txtIter.Text)
         PerHigh = 0.0
         NumHigh = 0
         Main1.Cursor = Cursors.WaitCursor
@@ -1505,7 +1505,7 @@ A10:
         ' Trans scales Font10 to the cell size. Positions are divided by Trans because
         ' ScaleTransform scales coordinates too, and the inverse transform afterwards restores the
         ' scale for the next cell.
-        Trans = CSng(XScale / 14.83)
+        Trans = XScale / 14.83
         Rect1.Width = Int(XScale)
         Rect1.Height = Int(YScale)
 
@@ -1543,7 +1543,7 @@ A10:
         YScale = Int((Main1.picGrid.Height - 5) / XWordSizeVer)
         If XScale > YScale Then XScale = YScale
         If YScale > XScale Then YScale = XScale
-        Trans = CSng(XScale / 14.83)
+        Trans = XScale / 14.83
         Rect1.Width = Int(XScale)
         Rect1.Height = Int(YScale)
 
@@ -1613,7 +1613,7 @@ A10:
         YScale = Int((Main1.picGrid.Height - 5) / XWordSizeVer)
         If XScale > YScale Then XScale = YScale
         If YScale > XScale Then YScale = XScale
-        Trans = CSng(XScale / 14.83)
+        Trans = XScale / 14.83
         Rect1.Width = Int(XScale)
         Rect1.Height = Int(YScale)
 

@@ -288,16 +288,16 @@ Public Class WriteClues
             For Col = 1 To Val(BD(1, 1).Width)
                 ' The field order per cell is the file layout, so any reader must use the same
                 ' order.
-                BinOut.Write(BD(CInt(Row), CInt(Col)).Num)
-                BinOut.Write(BD(CInt(Row), CInt(Col)).HorClue)
-                BinOut.Write(BD(CInt(Row), CInt(Col)).VerClue)
-                BinOut.Write(BD(CInt(Row), CInt(Col)).HorWord)
-                BinOut.Write(BD(CInt(Row), CInt(Col)).VerWord)
-                BinOut.Write(BD(CInt(Row), CInt(Col)).HorClueS)
-                BinOut.Write(BD(CInt(Row), CInt(Col)).VerClueS)
-                BinOut.Write(BD(CInt(Row), CInt(Col)).HorNum)
-                BinOut.Write(BD(CInt(Row), CInt(Col)).VerNum)
-                BinOut.Write(BD(CInt(Row), CInt(Col)).Letter)
+                BinOut.Write(BD(Row, Col).Num)
+                BinOut.Write(BD(Row, Col).HorClue)
+                BinOut.Write(BD(Row, Col).VerClue)
+                BinOut.Write(BD(Row, Col).HorWord)
+                BinOut.Write(BD(Row, Col).VerWord)
+                BinOut.Write(BD(Row, Col).HorClueS)
+                BinOut.Write(BD(Row, Col).VerClueS)
+                BinOut.Write(BD(Row, Col).HorNum)
+                BinOut.Write(BD(Row, Col).VerNum)
+                BinOut.Write(BD(Row, Col).Letter)
             Next Col
         Next Row
 
