@@ -301,7 +301,7 @@ Partial Public Class Main1
     End Sub
 
     Sub MakeClueListAnagram()
-        Dim i, j, k, l, m, n, i1, j1, k1, l1, m1, n1 As Integer
+        Dim i, j, k, l, i1, j1, k1, l1 As Integer
         Dim StreamOut As FileStream
         Dim StreamWrite As StreamWriter
 

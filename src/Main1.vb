@@ -204,7 +204,7 @@ Partial Public Class Main1
 
         Dim W As BinaryWriter
         Dim Str As FileStream
-        Dim Str1, Str2, Str3 As StreamWriter
+        Dim Str1 As StreamWriter
         Dim Str4 As StreamReader
         Dim SaveFD As SaveFileDialog
 
