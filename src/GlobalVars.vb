@@ -16,8 +16,6 @@ Module GlobalVars
     Public XN2 As Integer
     Public YN2 As Integer
 
-    Public Grid As Image
-
     Public GroupN As Integer
     Public StartN As Integer
     Public EndN As Integer

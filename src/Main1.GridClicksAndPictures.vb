@@ -230,8 +230,7 @@ Partial Public Class Main1
         GetGridFileName()
 
 
-        GlobalVars.Grid = Grid
-        GlobalVars.Grid.Save(GlobalVars.FileName)
+        Grid.Save(FileName)
 
     End Sub
     ''' <summary>
@@ -317,8 +316,7 @@ Partial Public Class Main1
         GetGridFileName()
 
 
-        GlobalVars.Grid = Grid
-        GlobalVars.Grid.Save(GlobalVars.FileName)
+        Grid.Save(FileName)
 
     End Sub
     ''' <summary>
@@ -547,8 +545,7 @@ Partial Public Class Main1
         GetGrid12FileName()
 
 
-        GlobalVars.Grid = Grid
-        GlobalVars.Grid.Save(GlobalVars.FileName)
+        Grid.Save(FileName)
 
     End Sub
 

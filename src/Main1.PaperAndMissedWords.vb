@@ -83,8 +83,7 @@ Partial Public Class Main1
         ' right before the save that uses it.
         GetSolFileName()
 
-        Grid = Bmp3
-        Grid.Save(FileName)
+        Bmp3.Save(FileName)
     End Sub
 
     ''' <summary>
@@ -466,12 +465,7 @@ Partial Public Class Main1
         Dim J2, J3, J4 As Integer
 
         'Save the missed words.
-        String1 = "Missed Words (Format 1 2 3).txt"
-        If String1.Length > 0 Then
-            FileName = String1
-        Else
-            FileName = "Missed Words (Format 1 2 3).txt"
-        End If
+        FileName = "Missed Words (Format 1 2 3).txt"
 
         ' ReviewMissed_Click opens files from this same Words folder with a *missed*.txt and
         ' *Missed*.txt filter, which matches this name where filters are case-sensitive too.
