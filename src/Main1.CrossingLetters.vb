@@ -13,7 +13,7 @@ Partial Public Class Main1
         Dim OpenFileDialog1 As New OpenFileDialog()
         OpenFileDialog1.Filter = "CW files (*CW.bin)|*CW.bin"
         MyResult = OpenFileDialog1.ShowDialog()
-        If MyResult <> 2 Then 'Cancel Button
+        If MyResult <> DialogResult.Cancel Then
 
             PuzzleSolved = False
 

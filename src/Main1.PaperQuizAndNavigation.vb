@@ -171,8 +171,8 @@ lab56:
 
     Private Sub toolEditClues_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolEditClues.Click
         ReadCWFile()
-        ' 2 is DialogResult.Cancel. Nothing is read and this form stays shown.
-        If MyResult = 2 Then Return
+        ' On Cancel nothing is read and this form stays shown.
+        If MyResult = DialogResult.Cancel Then Return
         CWMade = False
         WriteClues.Show()
         Hide()
@@ -184,7 +184,7 @@ lab56:
         Dim FileD1 As New OpenFileDialog()
         FileD1.Filter = "CW files (*CW.bin)|*CW.bin"
         MyResult = FileD1.ShowDialog()
-        If MyResult = 2 Then Return
+        If MyResult = DialogResult.Cancel Then Return
         FileName = FileD1.FileName
         DataName = FileName
         ' Walk back to the last "\" or "/". Dir keeps that separator at its end, and holds only the
