@@ -94,9 +94,9 @@ Module GlobalVars
     ''' <summary>
     ''' Sizes are in pixels, so these fonts keep the same pixel height at any display DPI.
     ''' </summary>
-    Public NumFont As New Font("txt", 20, FontStyle.Bold, GraphicsUnit.Pixel)
-    Public LetFont As New Font("txt", 36, FontStyle.Regular, GraphicsUnit.Pixel)
-    Public LetFont2 As New Font("txt", 36, FontStyle.Bold, GraphicsUnit.Pixel)
+    Public NumFont As New Font("Microsoft Sans Serif", 20, FontStyle.Bold, GraphicsUnit.Pixel)
+    Public LetFont As New Font("Microsoft Sans Serif", 36, FontStyle.Regular, GraphicsUnit.Pixel)
+    Public LetFont2 As New Font("Microsoft Sans Serif", 36, FontStyle.Bold, GraphicsUnit.Pixel)
     Public Font10 As New Font("Arial", 12, FontStyle.Regular, GraphicsUnit.Pixel)
 
     Public TotNumWords As Integer
